@@ -318,6 +318,10 @@ Public Class frmBuild
         frmRemote.pb2.Image = CreateSS()
     End Sub
 
+    Private Sub pb_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If e.Button = MouseButtons.Left Then m_PanStartPoint = New Point(e.X, e.Y)
+    End Sub
+
     Private Sub pb_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pb.MouseMove
         If e.Button = MouseButtons.Left Then
             ' AutoScrollPosition reads back as negative offsets but is set with positive ones, so
