@@ -120,6 +120,7 @@ Public Class frmBuild
             ' This keeps the last four characters. A 12-character name ending in .jpg gives
             ' Mid(name, 9, 12) = ".jpg".
             sFile = Mid(ofd.FileName, dDir - 3, dDir)
+            pb_DragDrop(pb, New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {ofd.FileName}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
         Else : Exit Sub
         End If
     End Sub
