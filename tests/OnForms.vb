@@ -24,4 +24,54 @@ Module OnForms
         ui.Join()
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
+
+    ''' <summary>Shows the main window, so that its Load has run, and hands it back.</summary>
+    Public Function Board() As frmBuild
+        My.MyProject.Forms.frmBuild.Show()
+        Return My.MyProject.Forms.frmBuild
+    End Function
+
+    ''' <summary>Raises a control's event through its protected On... method, as Windows Forms does.</summary>
+    Public Sub Raise(ByVal control As Control, ByVal onEvent As String, ByVal e As EventArgs)
+        control.GetType().GetMethod(onEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic,
+                                    Nothing, New Type() {e.GetType()}, Nothing).Invoke(control, New Object() {e})
+    End Sub
+
+    Public Function Mouse(ByVal button As MouseButtons, Optional ByVal x As Integer = 0, Optional ByVal y As Integer = 0) As MouseEventArgs
+        Return New MouseEventArgs(button, 1, x, y, 0)
+    End Function
+
+    Public Function Files(ByVal path As String) As DragEventArgs
+        Return New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {path}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+    End Function
+
+    ''' <summary>Writes a white picture with a red 10 x 10 block at its top left corner.</summary>
+    Public Function NewPicture(ByVal width As Integer, ByVal height As Integer, Optional ByVal format As Imaging.ImageFormat = Nothing) As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".img")
+        Using picture As New Bitmap(width, height), g As Graphics = Graphics.FromImage(picture)
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Red, 0, 0, 10, 10)
+            picture.Save(path, If(format, Imaging.ImageFormat.Png))
+        End Using
+        Return path
+    End Function
+
+    ''' <summary>Once the next modal dialog opens, hands it to answer.</summary>
+    Public Sub WhenDialogOpens(ByVal answer As Action(Of Form))
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                If dialog Is Nothing Then Exit Sub
+                timer.Dispose()
+                answer(dialog)
+            End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>Types the text where the dialog waits for it, and accepts.</summary>
+    Public Sub Accept(ByVal dialog As Form, ByVal text As String)
+        dialog.ActiveControl.Text = text
+        dialog.AcceptButton.PerformClick()
+    End Sub
 End Module
