@@ -33,7 +33,7 @@ Public Class BoardTests
         OnForms.Run(
             Sub()
                 Dim main As frmBuild = Board()
-                Dim path As String = IO.Path.GetTempFileName()
+                Dim path As String = NewFileName()
                 IO.File.WriteAllText(path, "no picture")
                 Dim message As String = Nothing
                 WhenDialogOpens(

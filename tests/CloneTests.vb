@@ -103,7 +103,9 @@ Public Class CloneTests
             Sub()
                 Dim main As frmBuild = Board()
                 Raise(main.pb, "OnDragDrop", Files(NewPicture(60, 40)))
-                Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".png")
+                Dim path As String = NewFileName()
+                ' Load's folder is not on this machine, so Mono would list its last folder, which may hold pictures.
+                main.sfd.InitialDirectory = IO.Path.GetDirectoryName(path)
                 WhenDialogOpens(Sub(dialog) dialog.CancelButton.PerformClick())
                 main.tsSave.PerformClick()
                 Assert.False(IO.File.Exists(path))

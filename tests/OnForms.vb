@@ -45,13 +45,23 @@ Module OnForms
         Return New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {path}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
     End Function
 
-    ''' <summary>Writes a white picture with a red 10 x 10 block at its top left corner.</summary>
-    Public Function NewPicture(ByVal width As Integer, ByVal height As Integer, Optional ByVal format As Imaging.ImageFormat = Nothing) As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".img")
+    ''' <summary>
+    ''' A new file name in the tests' own folder. The names end in .img: Mono's file dialogs make
+    ''' thumbnails of the image files they list, and one closed meanwhile can deadlock.
+    ''' </summary>
+    Public Function NewFileName() As String
+        Dim folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "pictures")
+        IO.Directory.CreateDirectory(folder)
+        Return IO.Path.Combine(folder, Guid.NewGuid().ToString() & ".img")
+    End Function
+
+    ''' <summary>Writes a white PNG picture with a red 10 x 10 block at its top left corner.</summary>
+    Public Function NewPicture(ByVal width As Integer, ByVal height As Integer) As String
+        Dim path As String = NewFileName()
         Using picture As New Bitmap(width, height), g As Graphics = Graphics.FromImage(picture)
             g.Clear(Color.White)
             g.FillRectangle(Brushes.Red, 0, 0, 10, 10)
-            picture.Save(path, If(format, Imaging.ImageFormat.Png))
+            picture.Save(path, Imaging.ImageFormat.Png)
         End Using
         Return path
     End Function
