@@ -76,7 +76,7 @@ Module globals
         g = Graphics.FromImage(OutputBmp)
         g.DrawImage(OutputBmp, _
                     New Rectangle(0, 0, saturn.Width, saturn.Height), _
-                    uranus.X, uranus.Y, saturn.Width, saturn.Height, _
+                    0, 0, saturn.Width, saturn.Height, _
                     GraphicsUnit.Pixel)
         g.Dispose()
 
