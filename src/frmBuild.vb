@@ -1,7 +1,8 @@
 Public Class frmBuild
     Public m_PanStartPoint As New Point
     ''' <summary>
-    ''' x and y hold pb's height and width as captured on tb_pb_MouseUp; xc and yc are their halves.
+    ''' x and y hold pb's height and width at a zoom of 100, worked out on tb_pb_MouseUp from its
+    ''' size and the zoom; xc and yc are their halves.
     ''' </summary>
     Dim x, xc, y, yc As Integer
 
@@ -97,14 +98,24 @@ Public Class frmBuild
     End Sub
 
     Private Sub tsSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsSave.Click
+        If frmRemote.pb2.Image Is Nothing Then Exit Sub
         sfd.FileName = "ImgBoard_default.jpg"
         If sfd.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         ElseIf sfd.FileName = vbNullString Then
             Exit Sub
         End If
-        ' Image.Save(String) does not choose the encoding from the extension.
-        frmRemote.pb2.Image.Save(sfd.FileName)
+        ' Image.Save(String) does not choose the encoding from the extension, so a known extension
+        ' picks it here; any other keeps the picture's own format.
+        Dim format As Imaging.ImageFormat = frmRemote.pb2.Image.RawFormat
+        Select Case LCase(IO.Path.GetExtension(sfd.FileName))
+            Case ".png" : format = Imaging.ImageFormat.Png
+            Case ".jpg", ".jpeg" : format = Imaging.ImageFormat.Jpeg
+            Case ".bmp" : format = Imaging.ImageFormat.Bmp
+            Case ".gif" : format = Imaging.ImageFormat.Gif
+            Case ".tif", ".tiff" : format = Imaging.ImageFormat.Tiff
+        End Select
+        frmRemote.pb2.Image.Save(sfd.FileName, format)
     End Sub
 
     ''' <summary>
@@ -158,6 +169,7 @@ Public Class frmBuild
 
     Private Sub Panel1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseDoubleClick
         'display original picture size
+        If pb.Image Is Nothing Then Exit Sub
         gbZoom.Visible = True
         tb_pb.Value = 100
         pb.SizeMode = Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -198,9 +210,9 @@ Public Class frmBuild
     End Sub
 
     Private Sub tb_pb_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tb_pb.MouseUp
-        x = pb.Height
+        x = pb.Height * 100 / tb_pb.Value
         xc = x / 2
-        y = pb.Width
+        y = pb.Width * 100 / tb_pb.Value
         yc = y / 2
     End Sub
 
@@ -230,7 +242,7 @@ Public Class frmBuild
         s = tsTitle.Text
         Select Case s
             Case Is = "Title"
-                frmRemote.lblRemote.Text = InputBox("Enter Text", frmRemote.lblRemote.Text)
+                frmRemote.lblRemote.Text = InputBox("Enter Text", , frmRemote.lblRemote.Text)
                 frmRemote.lblRemote.Top = frmRemote.Height - frmRemote.lblRemote.Height - 1
                 tsTitle.Text = "Top"
             Case Is = "Top"
@@ -265,11 +277,11 @@ Public Class frmBuild
         txt = tsRemoteBG.Text
         Select Case txt
             Case Is = "Center"
-                loc.X = Panel1.Right - pb.Width - 10
+                loc.X = Panel1.Width - pb.Width - 10
                 loc.Y = 10
                 tsRemoteBG.Text = "Top Right"
             Case Is = "Top Right"
-                loc.X = Panel1.Right - pb.Width - 10
+                loc.X = Panel1.Width - pb.Width - 10
                 loc.Y = (Panel1.Height) - pb.Height - 10
                 tsRemoteBG.Text = "Bottom Right"
             Case Is = "Bottom Right"
@@ -337,6 +349,7 @@ Public Class frmBuild
     ''' from pb, while 180 and Mirror start from pb2.
     ''' </summary>
     Private Sub ts90CW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ts90CW.Click
+        If pb.Image Is Nothing Then Exit Sub
         Dim mybmp As New Bitmap(pb.Image)
         Dim ex As Exception
         mybmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -348,6 +361,7 @@ Public Class frmBuild
     End Sub
 
     Private Sub ts180cw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ts180cw.Click
+        If frmRemote.pb2.Image Is Nothing Then Exit Sub
         Dim mybmp As New Bitmap(frmRemote.pb2.Image)
         Dim ex As Exception
         mybmp.RotateFlip(RotateFlipType.Rotate180FlipNone)
@@ -359,6 +373,7 @@ Public Class frmBuild
     End Sub
 
     Private Sub tsFlip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsFlip.Click
+        If frmRemote.pb2.Image Is Nothing Then Exit Sub
         Dim mybmp As New Bitmap(frmRemote.pb2.Image)
         Dim ex As Exception
         mybmp.RotateFlip(RotateFlipType.RotateNoneFlipX)

@@ -74,6 +74,10 @@ Public Class BoardTests
                 main.tb_pb.Value = 150
                 Raise(main.tb_pb, "OnScroll", EventArgs.Empty)
                 Assert.Equal(New Rectangle(200 - 75, 91 - 45, 150, 90), main.pb.Bounds)
+                Raise(main.tb_pb, "OnMouseUp", Mouse(MouseButtons.Left))
+                main.tb_pb.Value = 100
+                Raise(main.tb_pb, "OnScroll", EventArgs.Empty)
+                Assert.Equal(New Size(100, 60), main.pb.Size)
                 Raise(main.tb_pb, "OnMouseDown", Mouse(MouseButtons.Right))
                 Assert.Equal(200, main.tb_pb.Value)
                 Assert.Equal(main.Panel1.Size, main.pb.Size)
@@ -96,6 +100,7 @@ Public Class BoardTests
         OnForms.Run(
             Sub()
                 Dim main As frmBuild = Board()
+                Raise(main.Panel1, "OnMouseDoubleClick", Mouse(MouseButtons.Left))
                 Raise(main.pb, "OnDragDrop", Files(NewPicture(100, 60)))
                 Raise(main.tb_pb, "OnMouseDown", Mouse(MouseButtons.Right))
                 Raise(main.Panel1, "OnMouseDoubleClick", Mouse(MouseButtons.Left))
@@ -142,6 +147,10 @@ Public Class BoardTests
         OnForms.Run(
             Sub()
                 Dim main As frmBuild = Board()
+                main.ts90CW.PerformClick()
+                main.ts180cw.PerformClick()
+                main.tsFlip.PerformClick()
+                Assert.Null(main.pb.Image)
                 Raise(main.pb, "OnDragDrop", Files(NewPicture(60, 40)))
                 main.ts90CW.PerformClick()
                 Dim turned As Bitmap = main.pb.Image

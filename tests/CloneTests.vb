@@ -98,22 +98,27 @@ Public Class CloneTests
     End Sub
 
     <Fact>
-    Public Sub SaveWritesTheClonesPictureAndCancelWritesNothing()
+    Public Sub SaveWritesTheClonesPictureInItsNamesFormatAndCancelOrNoPictureWritesNothing()
         OnForms.Run(
             Sub()
                 Dim main As frmBuild = Board()
+                ' An empty folder: Load's folder is not on this machine, so Mono would list its last folder.
+                main.sfd.InitialDirectory = IO.Directory.CreateDirectory(IO.Path.ChangeExtension(NewFileName(), Nothing)).FullName
+                Dim path As String = IO.Path.Combine(main.sfd.InitialDirectory, "ImgBoard_default.jpg")
+                ' With no picture no dialog opens, so this answer waits for the next one.
+                WhenDialogOpens(Sub(dialog) dialog.AcceptButton.PerformClick())
+                main.tsSave.PerformClick()
+                Assert.False(IO.File.Exists(path))
                 Raise(main.pb, "OnDragDrop", Files(NewPicture(60, 40)))
-                Dim path As String = NewFileName()
-                ' Load's folder is not on this machine, so Mono would list its last folder, which may hold pictures.
-                main.sfd.InitialDirectory = IO.Path.GetDirectoryName(path)
+                main.tsSave.PerformClick()
+                Using saved As Image = Image.FromFile(path)
+                    Assert.Equal(Imaging.ImageFormat.Jpeg, saved.RawFormat)
+                    Assert.Equal(New Size(60, 40), saved.Size)
+                End Using
+                IO.File.Delete(path)
                 WhenDialogOpens(Sub(dialog) dialog.CancelButton.PerformClick())
                 main.tsSave.PerformClick()
                 Assert.False(IO.File.Exists(path))
-                WhenDialogOpens(Sub(dialog) Accept(dialog, path))
-                main.tsSave.PerformClick()
-                Using saved As Image = Image.FromFile(path)
-                    Assert.Equal(New Size(60, 40), saved.Size)
-                End Using
             End Sub)
     End Sub
 
