@@ -28,32 +28,31 @@ Module globals
         Dim imageDC As IntPtr
         Dim imageBmp As IntPtr
         Dim imageBmpPrev As IntPtr
-        Dim hhh As Integer
-        
-        Dim xy As New Point
-        Dim ccuu As New Size
 
-        xy = frmBuild.Panel1.Location
-        ccuu = frmBuild.Panel1.Size
+        Dim panelLocation As New Point
+        Dim panelSize As New Size
+
+        panelLocation = frmBuild.Panel1.Location
+        panelSize = frmBuild.Panel1.Size
 
         Dim X, Y As Integer
         defaultDC = CreateDC("DISPLAY", "", "", "")
         imageDC = CreateCompatibleDC(defaultDC)
-        imageBmp = CreateCompatibleBitmap(defaultDC, ccuu.Width, ccuu.Height)
+        imageBmp = CreateCompatibleBitmap(defaultDC, panelSize.Width, panelSize.Height)
         imageBmpPrev = SelectObject(imageDC, imageBmp)
 
         ' Screen position of the panel is the form origin plus the panel location plus a fixed 10
         ' and 30, e.g. form at 100,50 and panel at 8,8 gives 118,88.
-        X = frmBuild.Left + xy.X + 10
-        Y = frmBuild.Top + xy.Y + 30
+        X = frmBuild.Left + panelLocation.X + 10
+        Y = frmBuild.Top + panelLocation.Y + 30
 
-        hhh = BitBlt(imageDC, 0, 0, ccuu.Width, ccuu.Height, defaultDC, X, Y, SRCCOPY)
+        BitBlt(imageDC, 0, 0, panelSize.Width, panelSize.Height, defaultDC, X, Y, SRCCOPY)
 
         ' The bitmap must be selected back out before the DCs are deleted; FromHbitmap copies it,
         ' so the handle is then freed.
         imageBmp = SelectObject(imageDC, imageBmpPrev)
-        hhh = DeleteDC(defaultDC)
-        hhh = DeleteDC(imageDC)
+        DeleteDC(defaultDC)
+        DeleteDC(imageDC)
         screenShot = Image.FromHbitmap(imageBmp)
         DeleteObject(imageBmp)
         Return screenShot
@@ -65,18 +64,16 @@ Module globals
     Public Function CreateSS() As Bitmap
         Dim OutputBmp As Bitmap
         Dim g As Graphics
-        Dim uranus As New Point
-        Dim saturn As New Size
+        Dim panelSize As New Size
 
-        uranus = frmBuild.Panel1.Location
         frmRemote.pb2.Size = frmBuild.Panel1.Size
-        saturn = frmBuild.Panel1.Size
-        OutputBmp = New Bitmap(saturn.Width, saturn.Height)
-        frmBuild.Panel1.DrawToBitmap(OutputBmp, New Rectangle(0, 0, saturn.Width, saturn.Height))
+        panelSize = frmBuild.Panel1.Size
+        OutputBmp = New Bitmap(panelSize.Width, panelSize.Height)
+        frmBuild.Panel1.DrawToBitmap(OutputBmp, New Rectangle(0, 0, panelSize.Width, panelSize.Height))
         g = Graphics.FromImage(OutputBmp)
         g.DrawImage(OutputBmp, _
-                    New Rectangle(0, 0, saturn.Width, saturn.Height), _
-                    0, 0, saturn.Width, saturn.Height, _
+                    New Rectangle(0, 0, panelSize.Width, panelSize.Height), _
+                    0, 0, panelSize.Width, panelSize.Height, _
                     GraphicsUnit.Pixel)
         g.Dispose()
 
