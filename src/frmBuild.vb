@@ -1,10 +1,10 @@
 Public Class frmBuild
     Public m_PanStartPoint As New Point
     ''' <summary>
-    ''' x and y hold pb's height and width at a zoom of 100, worked out on tb_pb_MouseUp from its
-    ''' size and the zoom; xc and yc are their halves.
+    ''' baseHeight and baseWidth hold pb's height and width at a zoom of 100, worked out on
+    ''' tb_pb_MouseUp from its size and the zoom.
     ''' </summary>
-    Dim x, xc, y, yc As Integer
+    Dim baseHeight, baseWidth As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -210,10 +210,8 @@ Public Class frmBuild
     End Sub
 
     Private Sub tb_pb_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tb_pb.MouseUp
-        x = pb.Height * 100 / tb_pb.Value
-        xc = x / 2
-        y = pb.Width * 100 / tb_pb.Value
-        yc = y / 2
+        baseHeight = pb.Height * 100 / tb_pb.Value
+        baseWidth = pb.Width * 100 / tb_pb.Value
     End Sub
 
     ''' <summary>
@@ -222,10 +220,10 @@ Public Class frmBuild
     ''' 127.5, rounded.
     ''' </summary>
     Private Sub tb_pb_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tb_pb.Scroll
-        If x < 10 Then x = Panel1.Height
-        If y < 10 Then y = Panel1.Width
-        pb.Height = x * tb_pb.Value / 100
-        pb.Width = y * tb_pb.Value / 100
+        If baseHeight < 10 Then baseHeight = Panel1.Height
+        If baseWidth < 10 Then baseWidth = Panel1.Width
+        pb.Height = baseHeight * tb_pb.Value / 100
+        pb.Width = baseWidth * tb_pb.Value / 100
         pb.Top = Panel1.Height / 2 - pb.Height / 2
         pb.Left = Panel1.Width / 2 - pb.Width / 2
     End Sub
@@ -294,20 +292,20 @@ Public Class frmBuild
                 tsRemoteBG.Text = "Top Left"
             Case Is = "Top Left"
                 'center image
-                If x < 10 Then x = Panel1.Height
-                If y < 10 Then y = Panel1.Width
-                pb.Height = x * tb_pb.Value / 100
-                pb.Width = y * tb_pb.Value / 100
+                If baseHeight < 10 Then baseHeight = Panel1.Height
+                If baseWidth < 10 Then baseWidth = Panel1.Width
+                pb.Height = baseHeight * tb_pb.Value / 100
+                pb.Width = baseWidth * tb_pb.Value / 100
                 pb.Top = Panel1.Height / 2 - pb.Height / 2
                 pb.Left = Panel1.Width / 2 - pb.Width / 2
                 loc = pb.Location
                 tsRemoteBG.Text = "Center"
             Case Else
                 'center image
-                If x < 10 Then x = Panel1.Height
-                If y < 10 Then y = Panel1.Width
-                pb.Height = x * tb_pb.Value / 100
-                pb.Width = y * tb_pb.Value / 100
+                If baseHeight < 10 Then baseHeight = Panel1.Height
+                If baseWidth < 10 Then baseWidth = Panel1.Width
+                pb.Height = baseHeight * tb_pb.Value / 100
+                pb.Width = baseWidth * tb_pb.Value / 100
                 pb.Top = Panel1.Height / 2 - pb.Height / 2
                 pb.Left = Panel1.Width / 2 - pb.Width / 2
                 loc = pb.Location
