@@ -122,15 +122,8 @@ Public Class frmBuild
     ''' tsOpen_Click replaces the Load-time InitialDirectory with the current directory.
     ''' </summary>
     Private Sub tsOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsOpen.Click
-        Dim sDir, sFile As String
-        Dim dDir As Short
-        sDir = Environment.CurrentDirectory
-        ofd.InitialDirectory = sDir
+        ofd.InitialDirectory = Environment.CurrentDirectory
         If ofd.ShowDialog = Windows.Forms.DialogResult.OK Then
-            dDir = ofd.FileName.Length
-            ' This keeps the last four characters. A 12-character name ending in .jpg gives
-            ' Mid(name, 9, 12) = ".jpg".
-            sFile = Mid(ofd.FileName, dDir - 3, dDir)
             pb_DragDrop(pb, New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {ofd.FileName}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
         Else : Exit Sub
         End If
@@ -234,7 +227,6 @@ Public Class frmBuild
     ''' Title, and any other text resets it.
     ''' </summary>
     Private Sub tsTitle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsTitle.Click
-        Dim d As Integer
         Dim s As String
         frmRemote.lblRemote.Visible = True
         s = tsTitle.Text
@@ -244,8 +236,6 @@ Public Class frmBuild
                 frmRemote.lblRemote.Top = frmRemote.Height - frmRemote.lblRemote.Height - 1
                 tsTitle.Text = "Top"
             Case Is = "Top"
-                d = frmRemote.Top
-                d = frmRemote.lblRemote.Top
                 frmRemote.lblRemote.Top = 1
                 tsTitle.Text = "Center"
             Case Is = "Center"
