@@ -32,7 +32,7 @@ Public Class frmBuild
         End Select
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBuild_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim myPath, myPath2 As String
         ' A negative result disables, 0 to 59 hobbles, and 60 or more leaves the form as is.
         iCodeDays = Avenger(6)

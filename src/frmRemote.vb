@@ -1,5 +1,5 @@
 Public Class frmRemote
-    Private Sub frmMsg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmRemote_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.TransparencyKey = Color.Pink
         ' Sits 20 pixels right of and 10 below the main window's far corner; xRel and yRel keep
         ' that offset.
